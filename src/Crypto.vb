@@ -1,0 +1,71 @@
+Imports System.Text
+Imports System.IO
+Imports System.Security.Cryptography
+
+Module Crypto
+
+    Private sKy As String = "PLACEHOLDER_KEY_32_CHARACTERS_00"
+    Private sIV As String = "PLACEHOLDER_IV__32_CHARACTERS_00"
+
+    Public Function Decrypt(ByVal prm_text_to_decrypt As String)
+
+        Dim sEncrypted As String = prm_text_to_decrypt
+
+        Dim RijndaelCipher As New RijndaelManaged()
+        Dim EncryptedData As Byte()
+        Dim Encryptor As ICryptoTransform
+        Dim TextKey As Byte()
+        Dim IV As Byte()
+        Dim DecryptedData As Byte()
+        Dim ms As MemoryStream
+        Dim cs As CryptoStream
+
+        RijndaelCipher.Padding = PaddingMode.Zeros
+        RijndaelCipher.Mode = CipherMode.CBC
+        RijndaelCipher.KeySize = 256
+        RijndaelCipher.BlockSize = 256
+        TextKey = Encoding.ASCII.GetBytes(sKy)
+        IV = Encoding.ASCII.GetBytes(sIV)
+        Encryptor = RijndaelCipher.CreateDecryptor(TextKey, IV)
+        EncryptedData = System.Convert.FromBase64String(sEncrypted)
+        ReDim DecryptedData(EncryptedData.Length)
+        ms = New MemoryStream(EncryptedData)
+        cs = New CryptoStream(ms, Encryptor, CryptoStreamMode.Read)
+        cs.Read(DecryptedData, 0, DecryptedData.Length)
+        Return Encoding.ASCII.GetString(DecryptedData)
+
+    End Function
+
+    Public Function Encrypt(ByVal prm_text_to_encrypt As String)
+
+        Dim sToEncrypt As String = prm_text_to_encrypt
+
+        Dim RijndaelCipher As New RijndaelManaged()
+        Dim TextKey As Byte()
+        Dim IV As Byte()
+        Dim Encryptor As ICryptoTransform
+        Dim ms As MemoryStream
+        Dim cs As CryptoStream
+        Dim EncryptedData As Byte()
+        Dim CipherText As String
+
+        RijndaelCipher.Padding = PaddingMode.Zeros
+        RijndaelCipher.Mode = CipherMode.CBC
+        RijndaelCipher.KeySize = 256
+        RijndaelCipher.BlockSize = 256
+        TextKey = Encoding.ASCII.GetBytes(sKy)
+        IV = Encoding.ASCII.GetBytes(sIV)
+        Encryptor = RijndaelCipher.CreateEncryptor(TextKey, IV)
+        ms = New MemoryStream()
+        cs = New CryptoStream(ms, Encryptor, CryptoStreamMode.Write)
+        Dim Plaintext As Byte() = Encoding.ASCII.GetBytes(sToEncrypt)
+        cs.Write(Plaintext, 0, Plaintext.Length)
+        cs.FlushFinalBlock()
+        EncryptedData = ms.ToArray()
+        CipherText = Convert.ToBase64String(EncryptedData)
+
+        Return CipherText
+
+    End Function
+
+End Module

@@ -1,0 +1,68 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class QuaneVoSupportLinks
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.btnLiveSupportLauncher = New System.Windows.Forms.Label()
+        Me.btnForgotPassword = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'btnLiveSupportLauncher
+        '
+        Me.btnLiveSupportLauncher.BackColor = System.Drawing.Color.Transparent
+        Me.btnLiveSupportLauncher.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnLiveSupportLauncher.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnLiveSupportLauncher.ForeColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.btnLiveSupportLauncher.Location = New System.Drawing.Point(-3, 20)
+        Me.btnLiveSupportLauncher.Name = "btnLiveSupportLauncher"
+        Me.btnLiveSupportLauncher.Size = New System.Drawing.Size(120, 20)
+        Me.btnLiveSupportLauncher.TabIndex = 58
+        Me.btnLiveSupportLauncher.Text = "Live Support"
+        '
+        'btnForgotPassword
+        '
+        Me.btnForgotPassword.BackColor = System.Drawing.Color.Transparent
+        Me.btnForgotPassword.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnForgotPassword.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnForgotPassword.ForeColor = System.Drawing.Color.FromArgb(CType(CType(11, Byte), Integer), CType(CType(172, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.btnForgotPassword.Location = New System.Drawing.Point(-3, 0)
+        Me.btnForgotPassword.Name = "btnForgotPassword"
+        Me.btnForgotPassword.Size = New System.Drawing.Size(120, 19)
+        Me.btnForgotPassword.TabIndex = 57
+        Me.btnForgotPassword.Text = "Forgot Password?"
+        '
+        'QuaneVoSupportLinks
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.btnLiveSupportLauncher)
+        Me.Controls.Add(Me.btnForgotPassword)
+        Me.Name = "QuaneVoSupportLinks"
+        Me.Size = New System.Drawing.Size(118, 43)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Private WithEvents btnLiveSupportLauncher As System.Windows.Forms.Label
+    Private WithEvents btnForgotPassword As System.Windows.Forms.Label
+
+End Class
