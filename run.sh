@@ -6,6 +6,7 @@ set -eu
 cd "$(dirname "$0")"
 root=$PWD
 mode=${1:-test}
+shift || true
 
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || [ ! -e /usr/lib/mono/4.5/System.Windows.Forms.dll ]; then
   apt-get update
@@ -15,7 +16,7 @@ fi
 state=$(mktemp -d)
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null || true; rm -rf "$state"' EXIT
-export HOME=$state/home NETSH_STATE=$state/netsh PATH=$root/stubs:$PATH
+export HOME=$state/home NETSH_STATE=$state/netsh MONO_REGISTRY_PATH=$state/registry PATH=$root/stubs:$PATH
 mkdir -p "$HOME"
 
 project=src/RalleRa.vbproj
@@ -39,7 +40,7 @@ fi
 
 if [ "$mode" = test ]; then
   packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-  mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" "$state/bin/RalleRa.Tests.dll"
+  mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" "$state/bin/RalleRa.Tests.dll" "$@"
 else
   mono "$state/bin/RalleRa.exe"
 fi

@@ -4,13 +4,14 @@ Public Class ApiTests
     Public Sub WrongPasswordShowsInvalidAndConnectsNothing()
         OnUiThread(Sub()
                        SaveSetup("Australia")
+                       Dim before As String = CurrentDns().PrimaryDNS
                        Dim main As frmMain = OpenMain()
                        SignIn(main, "member", "wrong-pass")
                        Dim account As Label = Find(Of Label)(main, "lblAccountName")
                        WaitFor(Function() account.Text = "Invalid username or password.")
                        Assert.Equal(Color.OrangeRed, account.ForeColor)
                        Assert.False(main.Enabled)
-                       Assert.Equal("10.255.255.53", CurrentDns().PrimaryDNS)
+                       Assert.Equal(before, CurrentDns().PrimaryDNS)
                        CloseMain(main)
                    End Sub)
     End Sub
@@ -30,6 +31,52 @@ Public Class ApiTests
                        Assert.Equal(before, CurrentDns().PrimaryDNS)
                        CloseMain(main)
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateIsOfferedOnlyWhenThePublishedVersionIsNewer()
+        Assert.False(New Update().RequiresUpdate())
+        CallStandIn("test/version", "version", "1.2.0.0")
+        Try
+            Dim update As New Update()
+            Assert.True(update.RequiresUpdate())
+            Assert.Equal("1.2.0.0", update.UpdateVersion)
+            Assert.EndsWith("_1.2.0.0.exe", update.UpdateDownloadURL)
+            OnUiThread(Sub()
+                           Dim message As String = Nothing
+                           WhenOpen(Function(form) TypeOf form Is frmUpdateMessage,
+                                    Sub(form)
+                                        message = CType(form, frmUpdateMessage).lblMessage.Text
+                                        CType(form, frmUpdateMessage).btnClose.PerformClick()
+                                    End Sub)
+                           CloseMain(OpenMain())
+                           Assert.Equal("Version 1.2.0.0 is available.", message)
+                       End Sub)
+        Finally
+            CallStandIn("test/version", "version", "1.0.0.0")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NoUpdateWhenTheApiCannotBeReached()
+        Dim setup As AppDomainSetup = AppDomain.CurrentDomain.SetupInformation
+        Dim config As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(config, IO.File.ReadAllText(setup.ConfigurationFile).Replace(AppSettings.APILocationUrl, "http://127.0.0.1:1/"))
+        setup.ConfigurationFile = config
+        Dim unreachable As AppDomain = AppDomain.CreateDomain("unreachable", Nothing, setup)
+        CallStandIn("test/version", "version", "1.2.0.0")
+        Try
+            unreachable.DoCallBack(AddressOf CheckForUpdate)
+            Assert.False(CBool(unreachable.GetData("RequiresUpdate")))
+        Finally
+            CallStandIn("test/version", "version", "1.0.0.0")
+            AppDomain.Unload(unreachable)
+            IO.File.Delete(config)
+        End Try
+    End Sub
+
+    Private Shared Sub CheckForUpdate()
+        AppDomain.CurrentDomain.SetData("RequiresUpdate", New Update().RequiresUpdate())
     End Sub
 
 End Class

@@ -120,6 +120,7 @@ Module Ui
             .DefaultAdapter = Adapter().Name
             .DefaultAdapterId = Adapter().Id
             .IsSetup = True
+            .Save()
         End With
     End Sub
 
