@@ -2,31 +2,25 @@ Public Class ApiTests
 
     <Fact>
     Public Sub WrongPasswordShowsInvalidAndConnectsNothing()
-        OnUiThread(Sub()
-                       SaveSetup("Australia")
-                       Dim before As String = CurrentDns().PrimaryDNS
-                       Dim main As frmMain = OpenMain()
-                       SignIn(main, "member", "wrong-pass")
-                       Dim account As Label = Find(Of Label)(main, "lblAccountName")
-                       WaitFor(Function() account.Text = "Invalid username or password.")
-                       Assert.Equal(Color.OrangeRed, account.ForeColor)
-                       Assert.False(main.Enabled)
-                       Assert.Equal(before, CurrentDns().PrimaryDNS)
-                       CloseMain(main)
-                   End Sub)
+        SignInIsTurnedAway("member", "wrong-pass", "Invalid username or password.", "-")
     End Sub
 
     <Fact>
     Public Sub UnpaidAccountShowsItsPlanAndLeavesDnsAlone()
+        SignInIsTurnedAway("trial", "trial-pass", "Basic", "0 Days")
+    End Sub
+
+    Private Sub SignInIsTurnedAway(username As String, password As String, accountText As String, expiryText As String)
         OnUiThread(Sub()
                        SaveSetup("Australia")
                        Dim before As String = CurrentDns().PrimaryDNS
                        Dim main As frmMain = OpenMain()
-                       SignIn(main, "trial", "trial-pass")
+                       SignIn(main, username, password)
                        Dim account As Label = Find(Of Label)(main, "lblAccountName")
-                       WaitFor(Function() account.Text = "Basic")
-                       Assert.Equal("0 Days", Find(Of Label)(main, "lblExpiry").Text)
-                       Assert.Equal(Color.OrangeRed, account.ForeColor)
+                       Dim expiry As Label = Find(Of Label)(main, "lblExpiry")
+                       WaitFor(Function() account.Text = accountText)
+                       Assert.Equal(expiryText, expiry.Text)
+                       Assert.Equal({Color.OrangeRed, Color.OrangeRed}, {account.ForeColor, expiry.ForeColor})
                        Assert.False(main.Enabled)
                        Assert.Equal(before, CurrentDns().PrimaryDNS)
                        CloseMain(main)

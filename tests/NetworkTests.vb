@@ -7,6 +7,8 @@ Public Class NetworkTests
         OnUiThread(Sub()
                        SaveSetup("Germany")
                        NetShHelper.SetDNS(Adapter().Name, "192.0.2.50", "")
+                       Global.RalleRa.My.MySettings.Default.IsSetup = False
+                       Global.RalleRa.My.MySettings.Default.Save()
                        Dim main As frmMain = OpenMain()
                        Dim shown As String() = Nothing
                        WhenOpen(Function(form) TypeOf form Is frmSettings,
@@ -19,8 +21,8 @@ Public Class NetworkTests
                        Click(main.btnSettings)
                        Assert.Equal({"Germany", Adapter().Name, NetworkConfigurator.AdapterList().Count.ToString()}, shown)
                        With Global.RalleRa.My.MySettings.Default
-                           Assert.Equal({"United Kingdom", Adapter().Name, Adapter().Id, "192.0.2.50", "192.0.2.50"},
-                                        { .Country, .DefaultAdapter, .DefaultAdapterId, .OriginalPrimaryDNS, .OriginalSecondaryDNS})
+                           Assert.Equal({"United Kingdom", Adapter().Name, Adapter().Id, "192.0.2.50", "192.0.2.50", "True"},
+                                        { .Country, .DefaultAdapter, .DefaultAdapterId, .OriginalPrimaryDNS, .OriginalSecondaryDNS, .IsSetup.ToString()})
                        End With
                        CloseMain(main)
                    End Sub)
