@@ -99,7 +99,7 @@ Module Ui
     Sub SignIn(main As frmMain, username As String, password As String)
         Find(Of TextBox)(main, "txtUsername").Text = username
         Find(Of TextBox)(main, "txtPassword").Text = password
-        Click(Find(Of Control)(main, "btnEnable"))
+        Click(main.btnEnable)
     End Sub
 
     Function Adapter() As NetworkAdapter
@@ -127,9 +127,9 @@ Module Ui
     ''' <summary>
     ''' The API stand-in's test-only calls: /test/paid marks an account paid, /test/version publishes a version.
     ''' </summary>
-    Sub CallStandIn(path As String, name As String, value As String, Optional username As String = "member")
+    Sub CallStandIn(path As String, name As String, value As String)
         Using client As New Net.WebClient()
-            client.UploadValues(AppSettings.APILocationUrl & path, New NameValueCollection() From {{"username", username}, {name, value}})
+            client.UploadValues(AppSettings.APILocationUrl & path, New NameValueCollection() From {{"username", "member"}, {name, value}})
         End Using
     End Sub
 
