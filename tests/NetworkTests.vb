@@ -95,11 +95,8 @@ Public Class NetworkTests
     <Fact>
     Public Sub RefusedDnsChangeFallsBackToTheRegistryAndShowsNotConnected()
         OnUiThread(Sub()
-                       SaveSetup("Australia")
-                       CallStandIn("test/paid", "days", "30")
-                       Dim original As DnsEntry = CurrentDns()
-                       Dim main As frmMain = OpenMain()
-                       WaitFor(Function() main.ServerList.Count = 4)
+                       Dim original As DnsEntry = Nothing
+                       Dim main As frmMain = OpenForPaidAccount(original)
                        main.ServerList(1).dns_config = "not-an-address"
                        SignIn(main, "member", "member-pass")
                        WaitFor(Function() main.Enabled AndAlso Not main.IsProcessing())
@@ -113,14 +110,22 @@ Public Class NetworkTests
     End Sub
 
     Private Function EnablePaid(ByRef original As DnsEntry) As frmMain
+        Dim main As frmMain = OpenForPaidAccount(original)
+        SignIn(main, "member", "member-pass")
+        WaitFor(Function() Find(Of Label)(main, "lblConnectionStatus").Text = "Connected" AndAlso Not main.IsProcessing())
+        Assert.True(main.Enabled)
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Australia saved on the adapter, the member marked paid, and the window open with the downloaded servers.
+    ''' </summary>
+    Private Function OpenForPaidAccount(ByRef original As DnsEntry) As frmMain
         SaveSetup("Australia")
         CallStandIn("test/paid", "days", "30")
         original = CurrentDns()
         Dim main As frmMain = OpenMain()
         WaitFor(Function() main.ServerList.Count = 4)
-        SignIn(main, "member", "member-pass")
-        WaitFor(Function() Find(Of Label)(main, "lblConnectionStatus").Text = "Connected" AndAlso Not main.IsProcessing())
-        Assert.True(main.Enabled)
         Return main
     End Function
 
