@@ -134,6 +134,10 @@ Public Class frmMain
                         ' calls Connect only for a valid membership.
                         AuthenticationWorker.RunWorkerAsync(New AuthenticationRequest(txtUsername.Text, txtPassword.Text))
 
+                    Else
+                        btnEnable.BackgroundImage = My.Resources.Resources.enable
+                        btnEnable.Enabled = True
+                        btnEnable.Show()
                     End If
 
 

@@ -10,6 +10,21 @@ Public Class ApiTests
         SignInIsTurnedAway("trial", "trial-pass", "Basic", "0 Days")
     End Sub
 
+    <Fact>
+    Public Sub TooShortUsernameStartsNoSignInAndLeavesEnableInPlace()
+        OnUiThread(Sub()
+                       Dim main As frmMain = OpenMain()
+                       Dim account As Label = Find(Of Label)(main, "lblAccountName")
+                       Dim before As String = account.Text
+                       SignIn(main, "m", "member-pass")
+                       Pause(500)
+                       Assert.Equal(before, account.Text)
+                       Assert.False(main.IsProcessing())
+                       Assert.True(main.btnEnable.Visible AndAlso main.btnEnable.Enabled)
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
     Private Sub SignInIsTurnedAway(username As String, password As String, accountText As String, expiryText As String)
         OnUiThread(Sub()
                        SaveSetup("Australia")
