@@ -31,8 +31,8 @@ Module Crypto
         ReDim DecryptedData(EncryptedData.Length)
         ms = New MemoryStream(EncryptedData)
         cs = New CryptoStream(ms, Encryptor, CryptoStreamMode.Read)
-        cs.Read(DecryptedData, 0, DecryptedData.Length)
-        Return Encoding.ASCII.GetString(DecryptedData)
+        Dim length As Integer = cs.Read(DecryptedData, 0, DecryptedData.Length)
+        Return Encoding.ASCII.GetString(DecryptedData, 0, length).TrimEnd(ChrW(0))
 
     End Function
 

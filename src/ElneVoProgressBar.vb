@@ -25,13 +25,15 @@ Public Class ElneVoProgressBar
         For i = 1 To 100
             progIncrement.Width += 3
         Next
+        Value = 100
     End Sub
 
     Public Sub Reset()
         progIncrement.Width = 0
+        _value = 0
     End Sub
 
     Private Sub ProgressBar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        progIncrement.Width = 0
+        progIncrement.Width = _value * 3
     End Sub
 End Class

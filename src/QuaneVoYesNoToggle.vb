@@ -10,7 +10,15 @@ Public Class QuaneVoYesNoToggle
     ''' _Value.
     ''' </summary>
     Public ReadOnly Property Value As String
+    Private _ToggleState As ButtonToggleState = ButtonToggleState.Yes
     Public Property ToggleState As ButtonToggleState
+        Get
+            Return _ToggleState
+        End Get
+        Set(value As ButtonToggleState)
+            SetValue(value)
+        End Set
+    End Property
     Public Sub SetValue(State As ButtonToggleState)
         If State = ButtonToggleState.Yes Then
             picButton.Image = My.Resources.btnToggle_yes
@@ -44,9 +52,9 @@ Public Class QuaneVoYesNoToggle
     End Sub
 
     ''' <summary>
-    ''' Load runs when the control is first shown, so a SetValue made before then is reset to Yes.
+    ''' Load runs when the control is first shown and shows the state set before then, Yes if none was.
     ''' </summary>
     Private Sub QuaneVoYesNoToggle_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        SetValue(ButtonToggleState.Yes)
+        SetValue(_ToggleState)
     End Sub
 End Class

@@ -11,11 +11,11 @@ Public Class Settings
     End Property
 
     ''' <summary>
-    ''' Stored as Crypto.Encrypt's text. Decrypt pads with zeros, which are trimmed off.
+    ''' Stored as Crypto.Encrypt's text.
     ''' </summary>
     Public Property Password As String
         Get
-            Return Crypto.Decrypt(My.Settings.Password).TrimEnd(ChrW(0))
+            Return Crypto.Decrypt(My.Settings.Password)
         End Get
         Set(value As String)
             My.Settings.Password = Crypto.Encrypt(value)

@@ -24,7 +24,7 @@ Public Class Update
             Dim webver As New Version(ResultDownload)
             If My.Application.Info.Version < webver Then
                 Me.UpdateVersion = ResultDownload
-                Me.UpdateDownloadURL = "http://downloads.example/files/Smarter_DNS_" & Me.UpdateVersion & ".exe"
+                Me.UpdateDownloadURL = "https://downloads.example/files/Smarter_DNS_" & Me.UpdateVersion & ".exe"
                 Return True
             ElseIf My.Application.Info.Version >= webver Then
                 Return False

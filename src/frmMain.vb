@@ -440,6 +440,8 @@ Public Class frmMain
             Return False
 
         Catch ex As Exception
+            SetAsProcessing(False)
+            RunInThread(Sub() RefreshInterface())
             Return False
         End Try
 
@@ -587,10 +589,12 @@ Public Class frmMain
                 RunInThread(Sub() RefreshInterface())
 
                 SetAsProcessing(False)
-                Me.Enabled = True
+                Me.Enabled = False
                 Return False
             End If
         Catch ex As Exception
+            SetAsProcessing(False)
+            RunInThread(Sub() RefreshInterface())
             Return False
         End Try
     End Function
@@ -764,11 +768,18 @@ Public Class frmMain
 
     ''' <summary>
     ''' The threads are foreground threads, so the process stays alive until a pending Connect or
-    ''' Disconnect finishes, even after the form has closed.
+    ''' Disconnect finishes, even after the form has closed. What a thread throws, such as an Invoke
+    ''' on the closed form, is ignored.
     ''' </summary>
     Private Sub RunInThread(ByVal subroutine As ParameterizedThreadStart)
         Try
-            Dim workerThread As New Thread(subroutine)
+            Dim workerThread As New Thread(Sub(state)
+                                               Try
+                                                   subroutine(state)
+                                               Catch ex As Exception
+
+                                               End Try
+                                           End Sub)
             workerThread.IsBackground = False
             workerThread.Start()
 

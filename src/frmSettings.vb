@@ -22,10 +22,12 @@ Public Class frmSettings
             If entry IsNot Nothing Then
                 If entry.HasPrimary Then
                     My.Settings.OriginalPrimaryDNS = entry.PrimaryDNS
+                Else
+                    My.Settings.OriginalPrimaryDNS = ""
                 End If
 
                 ' When the adapter has no secondary DNS, the primary is stored in both settings.
-                ' If it has no primary either, OriginalPrimaryDNS keeps its earlier value.
+                ' If it has no primary either, both are emptied.
                 If entry.HasSecondary Then
                     My.Settings.OriginalSecondaryDNS = entry.SecondaryDNS
                 Else
@@ -94,7 +96,7 @@ Public Class frmSettings
 
         ' This runs after DataSource is set, so a saved adapter overrides the index 0 default.
         If My.Settings.DefaultAdapter IsNot Nothing Then
-            Dim ik As Integer = lstAdapter.FindString(My.Settings.DefaultAdapter)
+            Dim ik As Integer = lstAdapter.FindStringExact(My.Settings.DefaultAdapter)
             If (ik >= 0) Then
                 lstAdapter.SelectedIndex = ik
             End If

@@ -50,6 +50,7 @@ Public Class ApiTests
             Dim update As New Update()
             Assert.True(update.RequiresUpdate())
             Assert.Equal("1.2.0.0", update.UpdateVersion)
+            Assert.StartsWith("https://", update.UpdateDownloadURL)
             Assert.EndsWith("_1.2.0.0.exe", update.UpdateDownloadURL)
             OnUiThread(Sub()
                            Dim message As String = Nothing

@@ -12,6 +12,8 @@ Public Class CredentialsAndControlsTests
                        Assert.Equal("member", Find(Of TextBox)(main, "txtUsername").Text)
                        Assert.Equal("a 32-character password, spaced ", Find(Of TextBox)(main, "txtPassword").Text)
                        CloseMain(main)
+                       saved.Password = "member-pass"
+                       Assert.Equal("member-pass", New Settings().Password)
                    End Sub)
     End Sub
 
@@ -29,11 +31,18 @@ Public Class CredentialsAndControlsTests
                        Assert.Equal(300, bar.progIncrement.Width)
                        bar.Reset()
                        Assert.Equal(0, bar.progIncrement.Width)
+                       bar.Increment()
+                       Assert.Equal({1, 3}, {bar.Value, bar.progIncrement.Width})
+                       Using host As New Form()
+                           host.Controls.Add(bar)
+                           host.Show()
+                           Assert.Equal(3, bar.progIncrement.Width)
+                       End Using
                    End Sub)
     End Sub
 
     <Fact>
-    Public Sub ToggleFlipsOnClickAndLoadSetsYes()
+    Public Sub ToggleFlipsOnClickAndKeepsItsStateWhenShown()
         OnUiThread(Sub()
                        Dim toggle As New QuaneVoYesNoToggle()
                        toggle.SetValue(QuaneVoYesNoToggle.ButtonToggleState.No)
@@ -42,10 +51,12 @@ Public Class CredentialsAndControlsTests
                        Assert.Equal("Yes", toggle.Value)
                        Click(toggle.picButton)
                        Assert.Equal("No", toggle.Value)
+                       Dim untouched As New QuaneVoYesNoToggle()
                        Using host As New Form()
                            host.Controls.Add(toggle)
+                           host.Controls.Add(untouched)
                            host.Show()
-                           Assert.Equal("Yes", toggle.Value)
+                           Assert.Equal({"No", "Yes"}, {toggle.Value, untouched.Value})
                        End Using
                    End Sub)
     End Sub

@@ -89,6 +89,10 @@ Public Class NetworkTests
                            Assert.Equal(original.PrimaryDNS, CurrentDns().PrimaryDNS)
                            CloseMain(main)
                        Next
+                       Dim closed As frmMain = EnablePaid(Nothing)
+                       closed.Close()
+                       Pause(1500)
+                       Assert.True(closed.IsDisposed)
                    End Sub)
     End Sub
 
@@ -105,6 +109,37 @@ Public Class NetworkTests
                        Using key As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\Tcpip\Parameters\Interfaces\" & Adapter().Id)
                            Assert.Equal("not-an-address,203.0.113.3", key.GetValue("NameServer"))
                        End Using
+                       CloseMain(main)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FailedConnectOrRestoreLeavesEnableReadyForAnotherTry()
+        OnUiThread(Sub()
+                       Dim original As DnsEntry = Nothing
+                       Dim main As frmMain = OpenForPaidAccount(original)
+                       Global.RalleRa.My.MySettings.Default.DefaultAdapterId = "gone"
+                       SignIn(main, "member", "member-pass")
+                       WaitFor(Function() Not main.IsProcessing() AndAlso main.btnEnable.Visible)
+                       Assert.False(main.Enabled)
+                       Global.RalleRa.My.MySettings.Default.DefaultAdapterId = Adapter().Id
+                       main.ServerList(1).dns_config = Nothing
+                       Click(main.btnEnable)
+                       WaitFor(Function() Not main.IsProcessing() AndAlso main.btnEnable.Visible)
+                       Assert.False(main.Enabled)
+                       CloseMain(main)
+
+                       main = EnablePaid(original)
+                       Dim path As String = Environment.GetEnvironmentVariable("PATH")
+                       ' netsh can't be started
+                       Environment.SetEnvironmentVariable("PATH", "/usr/bin:/bin")
+                       Try
+                           Click(main.btnEnable)
+                           WaitFor(Function() Not main.IsProcessing() AndAlso main.btnEnable.Visible)
+                           Assert.True(main.Enabled)
+                       Finally
+                           Environment.SetEnvironmentVariable("PATH", path)
+                       End Try
                        CloseMain(main)
                    End Sub)
     End Sub

@@ -87,8 +87,7 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Disposes the window once the program's threads are done with it. Under Mono, InvokeRequired
-    ''' stays True once the handle is gone, so a RefreshInterface thread started by a close would throw.
+    ''' Disposes the window once the program's threads are done with it.
     ''' </summary>
     Sub CloseMain(main As frmMain)
         WaitFor(Function() Not main.IsProcessing())
