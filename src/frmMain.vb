@@ -72,7 +72,7 @@ Public Class frmMain
         ' does not start.
         PictureBox1.Capture = False
         Dim msg As Message
-        msg = Message.Create(Me.Handle, &HA1, New IntPtr(CInt(2)), IntPtr.Zero)
+        msg = Message.Create(Me.Handle, &HA1, New IntPtr(2), IntPtr.Zero)
         Me.DefWndProc(msg)
     End Sub
 
@@ -191,7 +191,6 @@ Public Class frmMain
             Dim adapterList As List(Of NetworkAdapter) = NetworkConfigurator.AdapterList()
 
             If adapterList IsNot Nothing AndAlso adapterList.Count > 0 Then
-                Dim validAdapterName As String = My.Settings.DefaultAdapter
                 Dim validAdapterId As String = My.Settings.DefaultAdapterId
                 ' get all the adapters regardless
 
