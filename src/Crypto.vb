@@ -4,16 +4,14 @@ Imports System.Security.Cryptography
 
 Module Crypto
 
-    Private sKy As String = "PLACEHOLDER_KEY_32_CHARACTERS_00"
+    Private sKey As String = "PLACEHOLDER_KEY_32_CHARACTERS_00"
     Private sIV As String = "PLACEHOLDER_IV__32_CHARACTERS_00"
 
     Public Function Decrypt(ByVal prm_text_to_decrypt As String)
 
-        Dim sEncrypted As String = prm_text_to_decrypt
-
         Dim RijndaelCipher As New RijndaelManaged()
         Dim EncryptedData As Byte()
-        Dim Encryptor As ICryptoTransform
+        Dim Decryptor As ICryptoTransform
         Dim TextKey As Byte()
         Dim IV As Byte()
         Dim DecryptedData As Byte()
@@ -24,21 +22,19 @@ Module Crypto
         RijndaelCipher.Mode = CipherMode.CBC
         RijndaelCipher.KeySize = 256
         RijndaelCipher.BlockSize = 256
-        TextKey = Encoding.ASCII.GetBytes(sKy)
+        TextKey = Encoding.ASCII.GetBytes(sKey)
         IV = Encoding.ASCII.GetBytes(sIV)
-        Encryptor = RijndaelCipher.CreateDecryptor(TextKey, IV)
-        EncryptedData = System.Convert.FromBase64String(sEncrypted)
+        Decryptor = RijndaelCipher.CreateDecryptor(TextKey, IV)
+        EncryptedData = System.Convert.FromBase64String(prm_text_to_decrypt)
         ReDim DecryptedData(EncryptedData.Length)
         ms = New MemoryStream(EncryptedData)
-        cs = New CryptoStream(ms, Encryptor, CryptoStreamMode.Read)
+        cs = New CryptoStream(ms, Decryptor, CryptoStreamMode.Read)
         Dim length As Integer = cs.Read(DecryptedData, 0, DecryptedData.Length)
         Return Encoding.ASCII.GetString(DecryptedData, 0, length).TrimEnd(ChrW(0))
 
     End Function
 
     Public Function Encrypt(ByVal prm_text_to_encrypt As String)
-
-        Dim sToEncrypt As String = prm_text_to_encrypt
 
         Dim RijndaelCipher As New RijndaelManaged()
         Dim TextKey As Byte()
@@ -53,12 +49,12 @@ Module Crypto
         RijndaelCipher.Mode = CipherMode.CBC
         RijndaelCipher.KeySize = 256
         RijndaelCipher.BlockSize = 256
-        TextKey = Encoding.ASCII.GetBytes(sKy)
+        TextKey = Encoding.ASCII.GetBytes(sKey)
         IV = Encoding.ASCII.GetBytes(sIV)
         Encryptor = RijndaelCipher.CreateEncryptor(TextKey, IV)
         ms = New MemoryStream()
         cs = New CryptoStream(ms, Encryptor, CryptoStreamMode.Write)
-        Dim Plaintext As Byte() = Encoding.ASCII.GetBytes(sToEncrypt)
+        Dim Plaintext As Byte() = Encoding.ASCII.GetBytes(prm_text_to_encrypt)
         cs.Write(Plaintext, 0, Plaintext.Length)
         cs.FlushFinalBlock()
         EncryptedData = ms.ToArray()
