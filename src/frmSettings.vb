@@ -38,8 +38,7 @@ Public Class frmSettings
             My.Settings.Save()
         End If
         If lstLocation.SelectedItem IsNot Nothing Then
-            Dim Location As String = lstLocation.SelectedItem.ToString
-            My.Settings.Country = Location
+            My.Settings.Country = lstLocation.SelectedItem.ToString
         End If
         My.Settings.IsSetup = True
         My.Settings.Save()
@@ -57,18 +56,17 @@ Public Class frmSettings
             Dim GEOAPI_Split As String() = GEOAPI.Split("|"c)
             ' A reply with fewer than three pipe-separated fields throws here. The catch then
             ' leaves Country unchanged.
-            Dim CountryName As String = Trim(GEOAPI_Split(2))
-            Me.Country = CountryName
+            Me.Country = Trim(GEOAPI_Split(2))
         Catch ex As Exception
 
         End Try
 
     End Sub
     Private Sub CheckGetGeoAPI()
-        Dim temp As New Thread(AddressOf Me.GetGeoAPIThread)
+        Dim workerThread As New Thread(AddressOf Me.GetGeoAPIThread)
         ' A background thread does not keep the process alive after the forms close.
-        temp.IsBackground = True
-        temp.Start()
+        workerThread.IsBackground = True
+        workerThread.Start()
     End Sub
 
 
@@ -96,9 +94,9 @@ Public Class frmSettings
 
         ' This runs after DataSource is set, so a saved adapter overrides the index 0 default.
         If My.Settings.DefaultAdapter IsNot Nothing Then
-            Dim ik As Integer = lstAdapter.FindStringExact(My.Settings.DefaultAdapter)
-            If (ik >= 0) Then
-                lstAdapter.SelectedIndex = ik
+            Dim adapterIndex As Integer = lstAdapter.FindStringExact(My.Settings.DefaultAdapter)
+            If (adapterIndex >= 0) Then
+                lstAdapter.SelectedIndex = adapterIndex
             End If
         End If
 
