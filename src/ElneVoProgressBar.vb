@@ -22,9 +22,6 @@ Public Class ElneVoProgressBar
     End Sub
 
     Public Sub Completed()
-        For i = 1 To 100
-            progIncrement.Width += 3
-        Next
         Value = 100
     End Sub
 
